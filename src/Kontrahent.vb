@@ -263,11 +263,11 @@ Public Class kontrahent
         page.Orientation = PdfSharp.PageOrientation.Landscape
         gfx = PdfSharp.Drawing.XGraphics.FromPdfPage(page)
         options = New PdfSharp.Drawing.XPdfFontOptions(PdfSharp.Pdf.PdfFontEncoding.Unicode, PdfSharp.Pdf.PdfFontEmbedding.Automatic)
-        font_h = New PdfSharp.Drawing.XFont("Verdana", 13, PdfSharp.Drawing.XFontStyle.Bold, options)
-        font_n = New PdfSharp.Drawing.XFont("Verdana", 10, PdfSharp.Drawing.XFontStyle.Bold, options)
-        font_n2 = New PdfSharp.Drawing.XFont("Verdana", 7.5, PdfSharp.Drawing.XFontStyle.Bold, options)
-        font_n3 = New PdfSharp.Drawing.XFont("Verdana", 6.5, PdfSharp.Drawing.XFontStyle.Regular, options)
-        font_datafooter = New PdfSharp.Drawing.XFont("Arial", 9, PdfSharp.Drawing.XFontStyle.Regular, options)
+        font_h = New PdfSharp.Drawing.XFont("Verdana", 13, PdfSharp.Drawing.XFontStyleEx.Bold, options)
+        font_n = New PdfSharp.Drawing.XFont("Verdana", 10, PdfSharp.Drawing.XFontStyleEx.Bold, options)
+        font_n2 = New PdfSharp.Drawing.XFont("Verdana", 7.5, PdfSharp.Drawing.XFontStyleEx.Bold, options)
+        font_n3 = New PdfSharp.Drawing.XFont("Verdana", 6.5, PdfSharp.Drawing.XFontStyleEx.Regular, options)
+        font_datafooter = New PdfSharp.Drawing.XFont("Arial", 9, PdfSharp.Drawing.XFontStyleEx.Regular, options)
         font = font_h
         size_font = 11.5
         size_cell = 16
