@@ -1,5 +1,5 @@
 Public Class glowna
-    Public config As New IniFile(IO.Path.Combine(My.Application.Info.DirectoryPath, "config.ini"))
+    Public config As New IniFile(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "config.ini"))
     Public klucz_szyfrujacy As String = "kontrahenci"
     Public kolor1 As String = "216,228,248"
     Public oknozamknij As Boolean = True
@@ -69,7 +69,7 @@ Public Class glowna
                 Dim k As New MySql.Data.MySqlClient.MySqlCommand("CREATE DATABASE IF NOT EXISTS `" & nazwa_bazy.Replace("`", "``") & "` DEFAULT CHARACTER SET utf8;", c)
                 k.ExecuteNonQuery()
                 c.ChangeDatabase(nazwa_bazy)
-                k.CommandText = IO.File.ReadAllText(IO.Path.Combine(My.Application.Info.DirectoryPath, "baza.sql"))
+                k.CommandText = IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "baza.sql"))
                 k.ExecuteNonQuery()
             End Using
             _okno_.Label1.Text = "Gotowe"
