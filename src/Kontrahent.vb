@@ -388,7 +388,11 @@ Public Class kontrahent
                 End Try
             End If
             fontpdf.Save(nazwa_plik)
-            System.Diagnostics.Process.Start(nazwa_plik)
+            If Environment.OSVersion.Platform = PlatformID.Unix Then
+                System.Diagnostics.Process.Start("xdg-open", """" & nazwa_plik & """")
+            Else
+                System.Diagnostics.Process.Start(nazwa_plik)
+            End If
         End If
     End Sub
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click

@@ -90,19 +90,23 @@ Public Class KontrahentTests
     End Sub
 
     <Fact>
-    Sub Drukuj_zapisuje_wielostronicowy_PDF_w_katalogu_tymczasowym()
+    Sub Drukuj_zapisuje_wielostronicowy_PDF_i_przekazuje_go_przegladarce()
         NaUi(Sub()
                  Start()
                  Sql("insert into kontrahenci (nazwa) select concat('Firma ', seq) from seq_1_to_45")
-                 Dim przed = Now.AddSeconds(-1)
-                 WOknie(Sub(k)
-                            Try
-                                k.Button4.PerformClick()
-                            Catch ex As ComponentModel.Win32Exception ' Mono bez programu do otwierania PDF; plik jest już zapisany
-                            End Try
-                        End Sub)
-                 Dim plik = New IO.DirectoryInfo(IO.Path.GetTempPath()).GetFiles("kontrahenci_*.pdf").Where(Function(p) p.LastWriteTime >= przed).Single()
-                 Dim pdf = IO.File.ReadAllText(plik.FullName)
+                 Dim katalog = IO.Path.Combine(IO.Path.GetTempPath(), "crm_xdg")
+                 Dim otwarty = IO.Path.Combine(katalog, "otwarty")
+                 IO.Directory.CreateDirectory(katalog)
+                 IO.File.Delete(otwarty)
+                 IO.File.WriteAllText(IO.Path.Combine(katalog, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" > " & otwarty & ".tmp; mv " & otwarty & ".tmp " & otwarty & vbLf)
+                 Diagnostics.Process.Start("chmod", "+x " & IO.Path.Combine(katalog, "xdg-open")).WaitForExit()
+                 Environment.SetEnvironmentVariable("PATH", katalog & ":" & Environment.GetEnvironmentVariable("PATH"))
+                 WOknie(Sub(k) k.Button4.PerformClick())
+                 For i = 1 To 50
+                     If IO.File.Exists(otwarty) Then Exit For
+                     Threading.Thread.Sleep(100)
+                 Next
+                 Dim pdf = IO.File.ReadAllText(IO.File.ReadAllText(otwarty).Trim())
                  Assert.StartsWith("%PDF", pdf)
                  Assert.Equal(2, Text.RegularExpressions.Regex.Matches(pdf, "/Type\s*/Page\b").Count)
              End Sub)
