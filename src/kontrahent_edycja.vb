@@ -8,8 +8,9 @@ Public Class kontrahent_edycja
 
     Private Sub kontrahent_edycja_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i As Integer
+        Dim p As TextBox() = pola()
         For i = 0 To kolumny.Length - 1
-            pola(i).Text = ""
+            p(i).Text = ""
         Next
         CheckBox1.Checked = False
         CheckBox2.Checked = False
@@ -21,7 +22,7 @@ Public Class kontrahent_edycja
             glowna.myReader = glowna.myCommand.ExecuteReader
             If glowna.myReader.Read Then
                 For i = 0 To kolumny.Length - 1
-                    pola(i).Text = Convert.ToString(glowna.myReader.GetValue(glowna.myReader.GetOrdinal(kolumny(i))))
+                    p(i).Text = Convert.ToString(glowna.myReader.GetValue(glowna.myReader.GetOrdinal(kolumny(i))))
                 Next
                 CheckBox1.Checked = Convert.ToString(glowna.myReader.GetValue(glowna.myReader.GetOrdinal("windykacja"))) = "tak"
                 CheckBox2.Checked = Convert.ToString(glowna.myReader.GetValue(glowna.myReader.GetOrdinal("faktura"))) = "tak"
@@ -37,6 +38,7 @@ Public Class kontrahent_edycja
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim i As Integer
+        Dim p As TextBox() = pola()
         If Len(Trim(TextBox1.Text)) = 0 Then
             _okno_.Label1.Text = "Podaj nazwę!"
             _okno_.ShowDialog()
@@ -50,7 +52,7 @@ Public Class kontrahent_edycja
         glowna.myCommand.CommandText = glowna.sql
         glowna.myCommand.Parameters.Clear()
         For i = 0 To kolumny.Length - 1
-            glowna.myCommand.Parameters.AddWithValue("@" & kolumny(i), pola(i).Text)
+            glowna.myCommand.Parameters.AddWithValue("@" & kolumny(i), p(i).Text)
         Next
         glowna.myCommand.Parameters.AddWithValue("@windykacja", IIf(CheckBox1.Checked, "tak", "nie"))
         glowna.myCommand.Parameters.AddWithValue("@faktura", IIf(CheckBox2.Checked, "tak", "nie"))
