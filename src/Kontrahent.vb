@@ -115,7 +115,7 @@ Public Class kontrahent
                 DataGridView1.Rows(i).Cells(5).Value = Convert.ToString(glowna.myReader.GetValue(glowna.myReader.GetOrdinal("osobak2")))
                 d = Convert.ToString(glowna.myReader.GetValue(glowna.myReader.GetOrdinal("limitub")))
                 If IsNumeric(d) Then
-                    DataGridView1.Rows(i).Cells(6).Value = Format(Convert.ToDouble(d), "N0")
+                    DataGridView1.Rows(i).Cells(6).Value = Format(CDbl(d), "N0")
                 Else
                     DataGridView1.Rows(i).Cells(6).Value = "0"
                 End If

@@ -3,17 +3,21 @@ Public Class KontrahentTests
     Sub Otwarcie_pokazuje_liste_kolory_informacje_i_historie()
         NaUi(Sub()
                  Start()
-                 Dodaj("Beta", ", windykacja='tak'")
+                 Dodaj("Beta", ", windykacja='tak', limitub='10 000 zł'")
                  Dim a = Dodaj("Alfa", ", faktura='tak', info='Stały klient'")
                  Dodaj("Gamma", ", datak=curdate() - interval 4 month")
                  Sql("insert into kontakt (kontrahent_id, data, czas, tresc) values (" & a & ", curdate(), '10:00', 'Rozmowa')")
+                 Dim kultura = Threading.Thread.CurrentThread.CurrentCulture
+                 Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pl-PL")
                  WOknie(Sub(k)
                             Dim wiersze = k.DataGridView1.Rows
                             Assert.Equal({"Alfa", "Beta", "Gamma"}, Nazwy())
                             Assert.Equal("Stały klient", k.RichTextBox1.Text)
                             Assert.Equal({Dzis(), "Rozmowa"}, {k.DataGridView2.Rows(0).Cells(0).Value, k.DataGridView2.Rows(0).Cells(1).Value})
                             Assert.Equal({Color.FromArgb(150, 255, 120), Color.FromArgb(255, 250, 157), Color.FromArgb(255, 0, 0)}, {wiersze(0).DefaultCellStyle.BackColor, wiersze(1).DefaultCellStyle.BackColor, wiersze(2).DefaultCellStyle.BackColor})
+                            Assert.Equal(Format(10000, "N0"), wiersze(1).Cells(6).Value)
                         End Sub)
+                 Threading.Thread.CurrentThread.CurrentCulture = kultura
              End Sub)
     End Sub
 
