@@ -5,12 +5,12 @@ Public Class connect
     End Sub
 
     Private Sub connect_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        TextBox1.Text = glowna.config.Read("Config", "login", 15)
+        TextBox1.Text = glowna.config.Read("Config", "login", "")
         tbox2h.Text = glowna.XORDecryption(glowna.klucz_szyfrujacy, glowna.config.Read("Config", "haslo", ""))
         TextBox2.Text = StrDup((Len(tbox2h.Text)), "x")
-        TextBox3.Text = glowna.config.Read("Config", "serwer", 15)
-        TextBox4.Text = glowna.config.Read("Config", "port", 15)
-        TextBox5.Text = glowna.config.Read("Config", "baza", 15)
+        TextBox3.Text = glowna.config.Read("Config", "serwer", "")
+        TextBox4.Text = glowna.config.Read("Config", "port", "")
+        TextBox5.Text = glowna.config.Read("Config", "baza", "")
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click

@@ -39,6 +39,18 @@ Public Class GlownaTests
                  g.ToolStripButton3.PerformClick()
                  g.config.Save("Config", "haslo", g.XOREncryption(g.klucz_szyfrujacy, "crm"))
                  Assert.Equal({"crm", "xxxxxxxxxxx", "tajne hasło", "127.0.0.1", "3306", Baza}, pola)
+                 Dim plik = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "config.ini")
+                 IO.File.Move(plik, plik & ".bak")
+                 Try
+                     Potem(Sub()
+                               pola = {F.connect.TextBox1.Text, F.connect.TextBox3.Text, F.connect.TextBox4.Text, F.connect.TextBox5.Text}
+                               F.connect.Close()
+                           End Sub)
+                     g.ToolStripButton3.PerformClick()
+                 Finally
+                     IO.File.Move(plik & ".bak", plik)
+                 End Try
+                 Assert.Equal({"", "", "", ""}, pola)
              End Sub)
     End Sub
 
