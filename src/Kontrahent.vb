@@ -93,7 +93,7 @@ Public Class kontrahent
     End Sub
     Function wczytaj_kontrahenci(Optional ByVal sql As String = "")
         Dim i As Integer
-        Dim d, d3, datam, ktom As String
+        Dim d, datam, ktom As String
         If Len(sql) = 0 Then sql = "select * from kontrahenci order by nazwa"
         DataGridView1.Rows.Clear()
         glowna.sql = "select count(*) from (" & sql & ") as haisagfmhasdf ;"
@@ -227,31 +227,27 @@ Public Class kontrahent
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        Dim font As PdfSharp.Drawing.XFont
-        Dim font2 As PdfSharp.Drawing.XFont
         Dim size_font As String
         Dim fontpdf As PdfSharp.Pdf.PdfDocument
         Dim options As PdfSharp.Drawing.XPdfFontOptions
         Dim gfx As PdfSharp.Drawing.XGraphics
-        Dim row, row2 As Integer
+        Dim row As Integer
         Dim left3 As Single = 25
         Dim suma As Integer
         Dim i As Integer
-        Dim size_cell As String
-        Dim tekst_pdf, tekst_pdf2, nazwa, nazwa_plik As String
+        Dim nazwa_plik As String
         Dim page As PdfSharp.Pdf.PdfPage
         Dim xpen As PdfSharp.Drawing.XPen
         Dim fulltext As String
         Dim nr_strony As Short
-        Dim wysok As Single
         Dim font_h As PdfSharp.Drawing.XFont
         Dim font_n As PdfSharp.Drawing.XFont
         Dim font_n2 As PdfSharp.Drawing.XFont
         Dim font_n3 As PdfSharp.Drawing.XFont
         Dim font_datafooter As PdfSharp.Drawing.XFont
-        Dim r, top_a As Single
+        Dim top_a As Single
         Dim k4 As Single
-        Dim d1, d1n, d2, d3, d4, d5, d6, d7, d8, d9, d10 As String
+        Dim d1, d2, d3, d4, d5, d6, d7, d8, d9, d10 As String
         k4 = 20
         top_a = 0 + k4
 
@@ -268,9 +264,7 @@ Public Class kontrahent
         font_n2 = New PdfSharp.Drawing.XFont("Verdana", 7.5, PdfSharp.Drawing.XFontStyleEx.Bold, options)
         font_n3 = New PdfSharp.Drawing.XFont("Verdana", 6.5, PdfSharp.Drawing.XFontStyleEx.Regular, options)
         font_datafooter = New PdfSharp.Drawing.XFont("Arial", 9, PdfSharp.Drawing.XFontStyleEx.Regular, options)
-        font = font_h
         size_font = 11.5
-        size_cell = 16
 
         glowna.sql = "select count(*) from kontrahenci ;"
         glowna.myCommand.CommandText = glowna.sql
