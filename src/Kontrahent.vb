@@ -135,18 +135,18 @@ Public Class kontrahent
                 DataGridView1.Rows(i).Cells(19).Value = ""
                 DataGridView1.Rows(i).Cells(20).Value = ""
                 Try
-                    DataGridView1.Rows(i).Cells(19).Value = Convert.ToString(Format(glowna.myReader.GetMySqlDateTime("datad").GetDateTime(), "dd.MM.yyyy"))
+                    DataGridView1.Rows(i).Cells(19).Value = Format(glowna.myReader.GetMySqlDateTime("datad").GetDateTime(), "dd.MM.yyyy")
                 Catch ex As Exception
 
                 End Try
                 Try
-                    DataGridView1.Rows(i).Cells(20).Value = Convert.ToString(Format(glowna.myReader.GetMySqlDateTime("datak").GetDateTime(), "dd.MM.yyyy"))
+                    DataGridView1.Rows(i).Cells(20).Value = Format(glowna.myReader.GetMySqlDateTime("datak").GetDateTime(), "dd.MM.yyyy")
                 Catch ex As Exception
 
                 End Try
                 datam = ""
                 Try
-                    datam = Convert.ToString(Format(glowna.myReader.GetMySqlDateTime("datam").GetDateTime(), "dd.MM.yyyy"))
+                    datam = Format(glowna.myReader.GetMySqlDateTime("datam").GetDateTime(), "dd.MM.yyyy")
                 Catch ex As Exception
 
                 End Try
@@ -207,7 +207,7 @@ Public Class kontrahent
                     Do While glowna.myReader.Read
                         DataGridView2.Rows(i).Cells(0).Value = ""
                         Try
-                            DataGridView2.Rows(i).Cells(0).Value = Convert.ToString(Format(glowna.myReader.GetMySqlDateTime("data").GetDateTime(), "dd.MM.yyyy"))
+                            DataGridView2.Rows(i).Cells(0).Value = Format(glowna.myReader.GetMySqlDateTime("data").GetDateTime(), "dd.MM.yyyy")
                         Catch ex As Exception
 
                         End Try
@@ -227,7 +227,7 @@ Public Class kontrahent
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        Dim size_font As String
+        Dim size_font As Single
         Dim fontpdf As PdfSharp.Pdf.PdfDocument
         Dim options As PdfSharp.Drawing.XPdfFontOptions
         Dim gfx As PdfSharp.Drawing.XGraphics
@@ -374,7 +374,7 @@ Public Class kontrahent
             gfx.DrawRectangle(xpen, 30, 553, 780, 0.7)
             gfx.DrawString("strona " & nr_strony.ToString, font_datafooter, PdfSharp.Drawing.XBrushes.Black, left3 + 365, 561, New PdfSharp.Drawing.XStringFormat)
             gfx.DrawString(Format(Now(), "dd-MM-yyyy"), font_datafooter, PdfSharp.Drawing.XBrushes.Black, left3 + 740, 561, New PdfSharp.Drawing.XStringFormat)
-            nazwa_plik = Convert.ToString(System.IO.Path.GetTempPath() & "kontrahenci_" & Format(Now, "HHmmss") & ".pdf")
+            nazwa_plik = System.IO.Path.GetTempPath() & "kontrahenci_" & Format(Now, "HHmmss") & ".pdf"
             If System.IO.File.Exists(nazwa_plik) = True Then
                 Try
                     System.IO.File.Delete(nazwa_plik)
@@ -475,7 +475,6 @@ Public Class kontrahent
         If Len(TextBox1.Text) > 0 Then where = TextBox1.Text
         sqlci = ""
         glowna.sql = "select COLUMN_NAME,COLUMN_TYPE from information_schema.columns where table_name like 'kontrahenci' and table_schema='" & glowna.baza & "' and column_name<>'KTOD' ;"
-        glowna.myCommand.CommandText = glowna.sql
         glowna.myCommand.CommandText = glowna.sql
         glowna.myReader = glowna.myCommand.ExecuteReader
         While glowna.myReader.Read()
