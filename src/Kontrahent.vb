@@ -228,7 +228,7 @@ Public Class kontrahent
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Dim size_font As Single
-        Dim fontpdf As PdfSharp.Pdf.PdfDocument
+        Dim dokument As PdfSharp.Pdf.PdfDocument
         Dim options As PdfSharp.Drawing.XPdfFontOptions
         Dim gfx As PdfSharp.Drawing.XGraphics
         Dim row As Integer
@@ -247,15 +247,15 @@ Public Class kontrahent
         Dim font_datafooter As PdfSharp.Drawing.XFont
         Dim top_a As Single
         Dim k4 As Single
-        Dim d1, d2, d3, d4, d5, d6, d7, d8, d9, d10 As String
+        Dim nazwa, telefon, telefon2, osobak, osobak2, limitub, ulica, kodp, miasto, kraj As String
         k4 = 20
         top_a = 0 + k4
 
         row = 0
-        fontpdf = New PdfSharp.Pdf.PdfDocument
-        fontpdf.Info.Title = "Utworzony przez program melmevan-handel"
-        fontpdf.Info.Author = "autor@firma.example"
-        page = fontpdf.AddPage()
+        dokument = New PdfSharp.Pdf.PdfDocument
+        dokument.Info.Title = "Utworzony przez program melmevan-handel"
+        dokument.Info.Author = "autor@firma.example"
+        page = dokument.AddPage()
         page.Orientation = PdfSharp.PageOrientation.Landscape
         gfx = PdfSharp.Drawing.XGraphics.FromPdfPage(page)
         options = New PdfSharp.Drawing.XPdfFontOptions(PdfSharp.Pdf.PdfFontEncoding.Unicode, PdfSharp.Pdf.PdfFontEmbedding.Automatic)
@@ -305,23 +305,23 @@ Public Class kontrahent
         nr_strony = 1
         If DataGridView1.RowCount > 0 Then
             For row = 0 To DataGridView1.RowCount - 1
-                d1 = Convert.ToString(DataGridView1.Rows(row).Cells(1).Value)
-                d7 = Convert.ToString(DataGridView1.Rows(row).Cells(2).Value)
-                d8 = Convert.ToString(DataGridView1.Rows(row).Cells(3).Value)
-                d5 = Convert.ToString(DataGridView1.Rows(row).Cells(4).Value)
-                d6 = Convert.ToString(DataGridView1.Rows(row).Cells(5).Value)
-                d2 = Convert.ToString(DataGridView1.Rows(row).Cells(6).Value)
-                d9 = Convert.ToString(DataGridView1.Rows(row).Cells(7).Value)
-                d3 = Convert.ToString(DataGridView1.Rows(row).Cells(8).Value)
-                d4 = Convert.ToString(DataGridView1.Rows(row).Cells(9).Value)
-                d10 = Convert.ToString(DataGridView1.Rows(row).Cells(10).Value)
+                nazwa = Convert.ToString(DataGridView1.Rows(row).Cells(1).Value)
+                telefon = Convert.ToString(DataGridView1.Rows(row).Cells(2).Value)
+                telefon2 = Convert.ToString(DataGridView1.Rows(row).Cells(3).Value)
+                osobak = Convert.ToString(DataGridView1.Rows(row).Cells(4).Value)
+                osobak2 = Convert.ToString(DataGridView1.Rows(row).Cells(5).Value)
+                limitub = Convert.ToString(DataGridView1.Rows(row).Cells(6).Value)
+                ulica = Convert.ToString(DataGridView1.Rows(row).Cells(7).Value)
+                kodp = Convert.ToString(DataGridView1.Rows(row).Cells(8).Value)
+                miasto = Convert.ToString(DataGridView1.Rows(row).Cells(9).Value)
+                kraj = Convert.ToString(DataGridView1.Rows(row).Cells(10).Value)
                 If top_a > 520 Then
                     gfx.DrawRectangle(xpen, 30, 90, 780, suma * size_font + size_font - 1)
                     gfx.DrawRectangle(xpen, 30, 553, 780, 0.7)
                     gfx.DrawString("strona " & nr_strony.ToString, font_datafooter, PdfSharp.Drawing.XBrushes.Black, left3 + 365, 561, New PdfSharp.Drawing.XStringFormat)
                     gfx.DrawString(Format(Now(), "dd-MM-yyyy"), font_datafooter, PdfSharp.Drawing.XBrushes.Black, left3 + 740, 561, New PdfSharp.Drawing.XStringFormat)
 
-                    page = fontpdf.AddPage()
+                    page = dokument.AddPage()
                     page.Orientation = PdfSharp.PageOrientation.Landscape
                     gfx = PdfSharp.Drawing.XGraphics.FromPdfPage(page)
                     top_a = 0 + k4
@@ -359,16 +359,16 @@ Public Class kontrahent
 
                 top_a = top_a + size_font
                 suma = suma + 1
-                gfx.DrawString(d1, font_n3, PdfSharp.Drawing.XBrushes.Black, left3 + 10, top_a, New PdfSharp.Drawing.XStringFormat)
-                gfx.DrawString(d7, font_n3, PdfSharp.Drawing.XBrushes.Black, left3 + 100, top_a, New PdfSharp.Drawing.XStringFormat)
-                gfx.DrawString(d8, font_n3, PdfSharp.Drawing.XBrushes.Black, left3 + 170, top_a, New PdfSharp.Drawing.XStringFormat)
-                gfx.DrawString(d5, font_n3, PdfSharp.Drawing.XBrushes.Black, left3 + 230, top_a, New PdfSharp.Drawing.XStringFormat)
-                gfx.DrawString(d6, font_n3, PdfSharp.Drawing.XBrushes.Black, left3 + 310, top_a, New PdfSharp.Drawing.XStringFormat)
-                gfx.DrawString(d2, font_n3, PdfSharp.Drawing.XBrushes.Black, left3 + 370, top_a, New PdfSharp.Drawing.XStringFormat)
-                gfx.DrawString(d9, font_n3, PdfSharp.Drawing.XBrushes.Black, left3 + 440, top_a, New PdfSharp.Drawing.XStringFormat)
-                gfx.DrawString(d3, font_n3, PdfSharp.Drawing.XBrushes.Black, left3 + 540, top_a, New PdfSharp.Drawing.XStringFormat)
-                gfx.DrawString(d4, font_n3, PdfSharp.Drawing.XBrushes.Black, left3 + 605, top_a, New PdfSharp.Drawing.XStringFormat)
-                gfx.DrawString(d10, font_n3, PdfSharp.Drawing.XBrushes.Black, left3 + 690, top_a, New PdfSharp.Drawing.XStringFormat)
+                gfx.DrawString(nazwa, font_n3, PdfSharp.Drawing.XBrushes.Black, left3 + 10, top_a, New PdfSharp.Drawing.XStringFormat)
+                gfx.DrawString(telefon, font_n3, PdfSharp.Drawing.XBrushes.Black, left3 + 100, top_a, New PdfSharp.Drawing.XStringFormat)
+                gfx.DrawString(telefon2, font_n3, PdfSharp.Drawing.XBrushes.Black, left3 + 170, top_a, New PdfSharp.Drawing.XStringFormat)
+                gfx.DrawString(osobak, font_n3, PdfSharp.Drawing.XBrushes.Black, left3 + 230, top_a, New PdfSharp.Drawing.XStringFormat)
+                gfx.DrawString(osobak2, font_n3, PdfSharp.Drawing.XBrushes.Black, left3 + 310, top_a, New PdfSharp.Drawing.XStringFormat)
+                gfx.DrawString(limitub, font_n3, PdfSharp.Drawing.XBrushes.Black, left3 + 370, top_a, New PdfSharp.Drawing.XStringFormat)
+                gfx.DrawString(ulica, font_n3, PdfSharp.Drawing.XBrushes.Black, left3 + 440, top_a, New PdfSharp.Drawing.XStringFormat)
+                gfx.DrawString(kodp, font_n3, PdfSharp.Drawing.XBrushes.Black, left3 + 540, top_a, New PdfSharp.Drawing.XStringFormat)
+                gfx.DrawString(miasto, font_n3, PdfSharp.Drawing.XBrushes.Black, left3 + 605, top_a, New PdfSharp.Drawing.XStringFormat)
+                gfx.DrawString(kraj, font_n3, PdfSharp.Drawing.XBrushes.Black, left3 + 690, top_a, New PdfSharp.Drawing.XStringFormat)
             Next
             gfx.DrawRectangle(xpen, 30, 90, 780, suma * size_font + size_font - 1)
             gfx.DrawRectangle(xpen, 30, 553, 780, 0.7)
@@ -381,7 +381,7 @@ Public Class kontrahent
                 Catch
                 End Try
             End If
-            fontpdf.Save(nazwa_plik)
+            dokument.Save(nazwa_plik)
             If Environment.OSVersion.Platform = PlatformID.Unix Then
                 System.Diagnostics.Process.Start("xdg-open", """" & nazwa_plik & """")
             Else
